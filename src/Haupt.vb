@@ -50,6 +50,7 @@ Public Class Haupt
                 txtWSUSName.Select()
                 Exit Sub
             End If
+            strWSUSGroup = txtWSUSGruppe.Text
 
 
             'Dienste überprüfen 
@@ -67,6 +68,13 @@ Public Class Haupt
                 strWSUS = "https://" & txtWSUSName.Text & ":" & cboPort1.Text
             Else
                 strWSUS = "http://" & txtWSUSName.Text & ":" & cboPort1.Text
+            End If
+            If txtReportWSUS.Text = "" Then
+                strReportWSUS = strWSUS
+            ElseIf cboPort2.Text = "443" Or cboPort2.Text = "8531" Then
+                strReportWSUS = "https://" & txtReportWSUS.Text & ":" & cboPort2.Text
+            Else
+                strReportWSUS = "http://" & txtReportWSUS.Text & ":" & cboPort2.Text
             End If
 
             'Status-Textbox leeren 
