@@ -111,14 +111,14 @@ Public Class Haupt
 
             'Windows Update Dienste neu starten
             If RestartService("WUAUSERV") = False Then
-                txtStatus.Text = "Der Dienst Windows Update konnte nicht neu gestartet werden."
+                MsgBox("Der Dienst Windows Update konnte nicht neu gestartet werden.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly)
             Else
                 txtStatus.Text = ""
                 txtStatus.Text = "Der Dienst Windows Update wurde erfolgreich neu gestartet."
             End If
 
             If RestartService("BITS") = False Then
-                txtStatus.Text = "Der Dienst Intelligenter Hintergrundübertragungsdienst konnte nicht neu gestartet werden."
+                MsgBox("Der Dienst Intelligenter Hintergrundübertragungsdienst konnte nicht neu gestartet werden.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly)
             Else
                 txtStatus.Text = ""
                 txtStatus.Text = "Der Dienst Intelligenter Hintergrundübertragungsdienst wurde erfolgreich neu gestartet."
@@ -229,6 +229,9 @@ Public Class Haupt
                     'Dienste starten 
                     If RestartService("WUAUSERV") = True Then
                         Status("Der Dienst Windows Update wurde wieder gestartet.")
+                    End If
+                    If RestartService("BITS") = True Then
+                        Status("Der Dienst Intelligenter Hintergrundübertragungsdienst wurde wieder gestartet.")
                     End If
                 End If
             End If

@@ -172,7 +172,7 @@ Public Class HauptTests
         Klick("cmdWULeeren")
         Assert.False(Directory.Exists(Path.Combine(Windir, "SoftwareDistribution")))
         Assert.Equal("RUNNING", Zustand("wuauserv"))
-        Assert.Equal("STOPPED", Zustand("bits"))
+        Assert.Equal("RUNNING", Zustand("bits"))
         Assert.Contains("wieder gestartet", Feld("txtStatus").Text)
     End Sub
 
