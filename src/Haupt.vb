@@ -8,8 +8,6 @@ Public Class Haupt
 
     Private Sub Haupt_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim strVersion As String = My.Application.Info.Version.ToString()
-        strVersion = LSet$(strVersion, 3)
         Me.Text = Application.ProductName & " " & Application.CompanyName & " Version " & LSet$(Application.ProductVersion, 3)
 
 
