@@ -133,9 +133,7 @@ Public Class Haupt
             Ausfuehren("wuauclt", " /reportnow")
 
             txtStatus.Text = ""
-            Dim strComputerName As String
-            strComputerName = System.Environment.MachineName
-            txtStatus.Text = "In wenigen Minuten muß der Rechner " & strComputerName & " in der WSUS-Konsole erscheinen. Aktualisieren Sie die Ansicht der WSUS-Konsole regelmässig."
+            txtStatus.Text = "In wenigen Minuten muß der Rechner " & System.Environment.MachineName & " in der WSUS-Konsole erscheinen. Aktualisieren Sie die Ansicht der WSUS-Konsole regelmässig."
 
         Catch ex As Exception
             ' Any exception from the steps above ends up here. The cursor reset below runs in
@@ -178,9 +176,7 @@ Public Class Haupt
             If strStatus <> "" Then txtStatus.Text = strStatus
             Application.DoEvents()
         Catch exErr As Exception
-            Dim strError As String
-            strError = exErr.Message & vbNewLine
-            MsgBox(strError, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Fehler beim schreiben des Status!")
+            MsgBox(exErr.Message & vbNewLine, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Fehler beim schreiben des Status!")
         End Try
     End Sub
 
@@ -196,9 +192,7 @@ Public Class Haupt
             txtStatus.Text = "wuauclt /detectnow und wuauclt /reportnow ausgeführt"
 
         Catch ex As Exception
-            Dim strEx As String
-            strEx = ex.Message & vbNewLine
-            MsgBox(strEx, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly)
+            MsgBox(ex.Message & vbNewLine, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly)
         End Try
 
     End Sub
@@ -235,9 +229,7 @@ Public Class Haupt
             End If
 
         Catch ex As Exception
-            Dim strEx As String
-            strEx = ex.Message & vbNewLine
-            MsgBox(strEx, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly)
+            MsgBox(ex.Message & vbNewLine, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly)
         End Try
 
 
@@ -248,9 +240,7 @@ Public Class Haupt
             'wuapp.exe im Verzeichnis C:\Windows\System32 starten 
             Ausfuehren(strWindowsDirectory & "\System32\wuapp.exe", "")
         Catch ex As Exception
-            Dim strEx As String
-            strEx = ex.Message & vbNewLine
-            MsgBox(strEx, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Nothing)
+            MsgBox(ex.Message & vbNewLine, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Nothing)
         End Try
     End Sub
 
@@ -261,9 +251,7 @@ Public Class Haupt
         Try
             ServiceStop("WUAUSERV")
         Catch ex As Exception
-            Dim strEx As String
-            strEx = ex.Message & vbNewLine
-            MsgBox(strEx, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Nothing)
+            MsgBox(ex.Message & vbNewLine, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Nothing)
         End Try
     End Sub
 
